@@ -1,0 +1,160 @@
+Public Class Form1
+
+    Public pfad1 As String = "C:\Program Files\SkyCleaner\flugz_4.gif"
+    Public pfad2 As String = "C:\Program Files\SkyCleaner\flugz_5.gif"
+    Public PATHOS, Ri As String
+    Public vis As String = "C:\Program Files\SkyCleaner\vis.ico"
+
+
+
+
+    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
+        If RadioButton1.Checked = False And RadioButton2.Checked = False Then ' Überprüfung ob ein Feind ausgewählt wurde
+            Exit Sub
+        End If
+
+        Dim X, Y As Integer
+        X = PictureBox1.Location.X
+        Y = PictureBox1.Location.Y
+
+        Y = 65
+        If RadioButton1.Checked = True Then
+            PATHOS = pfad2 ' wird in Timer1_Tick benötigt
+            Ri = "e" ' wird in Pb_Click benötigt
+            X = 489
+        ElseIf RadioButton2.Checked = True Then
+            PATHOS = pfad1
+            Ri = "d"
+            X = -28
+        End If
+
+
+
+        PictureBox1.Image = Image.FromFile(PATHOS)
+        PictureBox1.Location = New Point(X, Y)
+        Timer1.Start()
+
+        Label2.Text = 0 ' Punkte reset
+        Label4.Text = 30 ' Zeit wieder auf 30 
+
+    End Sub
+
+    Private Sub Pb_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox1.Click
+
+        ' The shot sound plays before the position check, so blocked clicks also sound.
+        My.Computer.Audio.Play(My.Resources.shot, AudioPlayMode.Background)
+        If Ri = "d" Then
+            ' Moving left from 489, the positions 489, 452 and 415 cannot be hit.
+            If PictureBox1.Location.X > 400 Then
+                Exit Sub
+            End If
+            Label2.Text += 1
+            PictureBox1.Image = Nothing
+            PictureBox1.Location = New Point(489, 65)
+        ElseIf Ri = "e" Then
+            ' Moving right, the positions up to 46 cannot be hit.
+            If PictureBox1.Location.X < 72 Then
+                Exit Sub
+            End If
+            Label2.Text += 1
+            PictureBox1.Image = Nothing
+            PictureBox1.Location = New Point(-28, 65)
+
+        End If
+
+
+    End Sub
+
+    Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs) Handles Timer1.Tick
+        ' Timer1 ticks every 500 ms, so each tick takes 0.5 off the label, and 30 seconds last 60
+        ' ticks. The label text is parsed and rewritten as a number, following the current
+        ' culture.
+        Label4.Text -= 0.5 ' setzt bei jedem tick 0.5 sekunden aufn her
+        Dim random As New Random()
+        If Ri = "d" Then
+
+            If PictureBox1.Location.X < -28 Then
+                Dim x As Integer
+                x = 489
+                Dim y As Integer
+                y = random.Next(64, 181)
+                PictureBox1.Location = New Point(x, y)
+            End If
+            ' The string is compared as a number, so the game ends on the tick that reaches 0.
+            If Label4.Text = 0 Then
+                PictureBox1.Image = Nothing
+                Timer1.Stop()
+            Else
+                ' Pb_Click clears the image on a hit, so it is reloaded here to show the plane
+                ' again.
+                PictureBox1.Image = Image.FromFile(PATHOS)
+                change()
+            End If
+
+        ElseIf Ri = "e" Then
+            If PictureBox1.Location.X > 489 Then
+                Dim x As Integer
+                x = -28
+                Dim y As Integer
+                y = random.Next(100, 181)
+                PictureBox1.Location = New Point(x, y)
+
+            End If
+            If Label4.Text = 0 Then
+                PictureBox1.Image = Nothing
+                Timer1.Stop()
+            Else
+                PictureBox1.Image = Image.FromFile(PATHOS)
+                change()
+            End If
+        End If
+    End Sub
+
+    Public Sub change()
+
+
+        Dim x, y As Integer
+        x = PictureBox1.Location.X
+        y = PictureBox1.Location.Y
+
+
+        Dim rand As New Random
+        Dim rand_1 As Integer
+        ' Next(-35, 35) yields -35..34, and y is not held inside the panel.
+        rand_1 = rand.Next(-35, 35)
+        y = y + rand_1
+
+        If Ri = "d" Then
+            ' At 37 px per tick, the plane takes 14 ticks (about 7 s) to go from 489 to below -28.
+            PictureBox1.Location = New Point(x - 37, y)
+
+        Else
+            PictureBox1.Location = New Point(x + 37, y)
+        End If
+
+
+    End Sub
+
+    Private Sub Panel1_s(sender As System.Object, e As System.EventArgs) Handles Panel1.Click ' Geräusch für Fehlschuss
+        My.Computer.Audio.Play(My.Resources.shot, AudioPlayMode.Background)
+    End Sub
+
+    Private Sub cur() Handles PictureBox1.MouseHover, PictureBox1.MouseMove, Panel1.MouseHover, Panel1.MouseMove
+        Cursor = New Cursor(vis)
+    End Sub
+    Private Sub cur_l() Handles Panel1.MouseLeave
+        Cursor = Cursors.Default
+    End Sub
+
+
+    Private Sub Form1_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load ' Bilder in Datei speichern
+        ' The images are written only when the folder is missing.
+        If System.IO.Directory.Exists("C:\Program Files\SkyCleaner\") = True Then
+            Exit Sub
+        Else
+            System.IO.Directory.CreateDirectory("C:\Program Files\SkyCleaner\") ' in RessourcenDatei muss 2 bilder rein 1. heißen "flugz_4" & 2. "flugz_5"
+            My.Resources.flugz_4.Save("C:\Program Files\SkyCleaner\flugz_4.gif")
+            My.Resources.flugz_5.Save("C:\Program Files\SkyCleaner\flugz_5.gif")
+        End If
+    End Sub
+End Class
