@@ -43,6 +43,9 @@ Public Class Form1
 
         ' The shot sound plays before the position check, so blocked clicks also sound.
         My.Computer.Audio.Play(My.Resources.shot, AudioPlayMode.Background)
+        If Timer1.Enabled = False Then ' after the round no click counts
+            Exit Sub
+        End If
         If Ri = "d" Then
             ' Moving left from 489, the positions 489, 452 and 415 cannot be hit.
             If PictureBox1.Location.X > 400 Then
@@ -87,7 +90,7 @@ Public Class Form1
             Else
                 ' Pb_Click clears the image on a hit, so it is reloaded here to show the plane
                 ' again.
-                PictureBox1.Image = Image.FromFile(PATHOS)
+                If PictureBox1.Image Is Nothing Then PictureBox1.Image = Image.FromFile(PATHOS)
                 change()
             End If
 
@@ -104,7 +107,7 @@ Public Class Form1
                 PictureBox1.Image = Nothing
                 Timer1.Stop()
             Else
-                PictureBox1.Image = Image.FromFile(PATHOS)
+                If PictureBox1.Image Is Nothing Then PictureBox1.Image = Image.FromFile(PATHOS)
                 change()
             End If
         End If
@@ -120,9 +123,9 @@ Public Class Form1
 
         Dim rand As New Random
         Dim rand_1 As Integer
-        ' Next(-35, 35) yields -35..34, and y is not held inside the panel.
+        ' Next(-35, 35) yields -35..34, and y is held inside the panel.
         rand_1 = rand.Next(-35, 35)
-        y = y + rand_1
+        y = Math.Min(Math.Max(y + rand_1, 0), Panel1.ClientSize.Height - PictureBox1.Height)
 
         If Ri = "d" Then
             ' At 37 px per tick, the plane takes 14 ticks (about 7 s) to go from 489 to below -28.
@@ -140,7 +143,7 @@ Public Class Form1
     End Sub
 
     Private Sub cur() Handles PictureBox1.MouseHover, PictureBox1.MouseMove, Panel1.MouseHover, Panel1.MouseMove
-        Cursor = New Cursor(vis)
+        If Cursor Is Cursors.Default Then Cursor = New Cursor(vis)
     End Sub
     Private Sub cur_l() Handles Panel1.MouseLeave
         Cursor = Cursors.Default
@@ -148,13 +151,14 @@ Public Class Form1
 
 
     Private Sub Form1_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load ' Bilder in Datei speichern
-        ' The images are written only when the folder is missing.
-        If System.IO.Directory.Exists("C:\Program Files\SkyCleaner\") = True Then
+        ' The images and the cursor are written only when one of their files is missing.
+        If System.IO.File.Exists(pfad1) = True And System.IO.File.Exists(pfad2) = True And System.IO.File.Exists(vis) = True Then
             Exit Sub
         Else
             System.IO.Directory.CreateDirectory("C:\Program Files\SkyCleaner\") ' in RessourcenDatei muss 2 bilder rein 1. heißen "flugz_4" & 2. "flugz_5"
             My.Resources.flugz_4.Save("C:\Program Files\SkyCleaner\flugz_4.gif")
             My.Resources.flugz_5.Save("C:\Program Files\SkyCleaner\flugz_5.gif")
+            System.IO.File.WriteAllBytes(vis, My.Resources.vis)
         End If
     End Sub
 End Class

@@ -15,7 +15,6 @@ Public Class Form1Tests
     Public Sub New()
         Directory.CreateDirectory(folder)
         Environment.CurrentDirectory = folder
-        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "vis.ico"), "C:\Program Files\SkyCleaner\vis.ico")
         f = New Global.sky_cleaner.Form1()
         f.Show()
     End Sub
@@ -52,17 +51,22 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub FirstStart_SavesThePlanesAsGif_OnlyWhenTheFolderIsMissing()
+    Public Sub FirstStart_SavesThePlanesAsGif_OnlyWhenOneIsMissing()
         For Each plane In {f.pfad1, f.pfad2}
             Using img = Image.FromFile(plane)
                 Assert.Equal(Imaging.ImageFormat.Gif, img.RawFormat)
             End Using
-            File.Delete(plane)
         Next
+        File.WriteAllText(f.pfad1, "kept")
         Using second As New Global.sky_cleaner.Form1()
             second.Show()
         End Using
-        Assert.False(File.Exists(f.pfad1))
+        Assert.Equal("kept", File.ReadAllText(f.pfad1))
+        File.Delete(f.pfad2) ' the folder is there and a plane is not: it is written again
+        Using third As New Global.sky_cleaner.Form1()
+            third.Show()
+        End Using
+        Assert.True(File.Exists(f.pfad2))
     End Sub
 
     <Theory>
@@ -111,11 +115,16 @@ Public Class Form1Tests
     <Theory>
     <InlineData(1, -28)>
     <InlineData(2, 489)>
-    Public Sub ClickOnThePlane_CountsAHit_ButNotInTheZoneThatCannotBeHit(enemy As Integer, startX As Integer)
+    Public Sub ClickOnThePlane_CountsAHit_ButNotInTheZoneThatCannotBeHitNorAfterTheRound(enemy As Integer, startX As Integer)
         StartRound(enemy)
         Raise(f.PictureBox1, "OnClick", EventArgs.Empty)
         Assert.Equal("1", f.Label2.Text)
         Assert.Equal(New Point(startX, 65), f.PictureBox1.Location)
+        Raise(f.PictureBox1, "OnClick", EventArgs.Empty)
+        Assert.Equal("1", f.Label2.Text)
+        f.Label4.Text = CStr(0.5)
+        Raise(f.Timer1, "OnTick", EventArgs.Empty) ' the time is up
+        f.PictureBox1.Location = New Point(200, 65)
         Raise(f.PictureBox1, "OnClick", EventArgs.Empty)
         Assert.Equal("1", f.Label2.Text)
     End Sub

@@ -69,5 +69,15 @@ Namespace My.Resources
                 Return ResourceManager.GetStream("shot", resourceCulture)
             End Get
         End Property
+        
+        '''<summary>
+        '''  Sucht eine lokalisierte Ressource vom Typ System.Byte[].
+        '''</summary>
+        Friend ReadOnly Property vis() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("vis", resourceCulture)
+                Return CType(obj,Byte())
+            End Get
+        End Property
     End Module
 End Namespace
