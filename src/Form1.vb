@@ -156,8 +156,8 @@ Public Class Form1
             Exit Sub
         Else
             System.IO.Directory.CreateDirectory("C:\Program Files\SkyCleaner\") ' in RessourcenDatei muss 2 bilder rein 1. heißen "flugz_4" & 2. "flugz_5"
-            My.Resources.flugz_4.Save("C:\Program Files\SkyCleaner\flugz_4.gif")
-            My.Resources.flugz_5.Save("C:\Program Files\SkyCleaner\flugz_5.gif")
+            My.Resources.flugz_4.Save(pfad1)
+            My.Resources.flugz_5.Save(pfad2)
             System.IO.File.WriteAllBytes(vis, My.Resources.vis)
         End If
     End Sub
