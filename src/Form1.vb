@@ -14,8 +14,6 @@ Public Class Form1
         End If
 
         Dim X, Y As Integer
-        X = PictureBox1.Location.X
-        Y = PictureBox1.Location.Y
 
         Y = 65
         If RadioButton1.Checked = True Then
@@ -77,11 +75,7 @@ Public Class Form1
         If Ri = "d" Then
 
             If PictureBox1.Location.X < -28 Then
-                Dim x As Integer
-                x = 489
-                Dim y As Integer
-                y = random.Next(64, 181)
-                PictureBox1.Location = New Point(x, y)
+                PictureBox1.Location = New Point(489, random.Next(64, 181))
             End If
             ' The string is compared as a number, so the game ends on the tick that reaches 0.
             If Label4.Text = 0 Then
@@ -96,11 +90,7 @@ Public Class Form1
 
         ElseIf Ri = "e" Then
             If PictureBox1.Location.X > 489 Then
-                Dim x As Integer
-                x = -28
-                Dim y As Integer
-                y = random.Next(100, 181)
-                PictureBox1.Location = New Point(x, y)
+                PictureBox1.Location = New Point(-28, random.Next(100, 181))
 
             End If
             If Label4.Text = 0 Then
@@ -122,10 +112,8 @@ Public Class Form1
 
 
         Dim rand As New Random
-        Dim rand_1 As Integer
         ' Next(-35, 35) yields -35..34, and y is held inside the panel.
-        rand_1 = rand.Next(-35, 35)
-        y = Math.Min(Math.Max(y + rand_1, 0), Panel1.ClientSize.Height - PictureBox1.Height)
+        y = Math.Min(Math.Max(y + rand.Next(-35, 35), 0), Panel1.ClientSize.Height - PictureBox1.Height)
 
         If Ri = "d" Then
             ' At 37 px per tick, the plane takes 14 ticks (about 7 s) to go from 489 to below -28.
