@@ -126,7 +126,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub Panel1_s(sender As System.Object, e As System.EventArgs) Handles Panel1.Click ' Geräusch für Fehlschuss
+    Private Sub Panel1_Click(sender As System.Object, e As System.EventArgs) Handles Panel1.Click ' Geräusch für Fehlschuss
         My.Computer.Audio.Play(My.Resources.shot, AudioPlayMode.Background)
     End Sub
 
